@@ -1,0 +1,40 @@
+Public Class G2PRuleTests
+
+    Private Shared Function Convert(language As String, text As String) As String
+        Return New clsG2P().WelcomeG2p(language, text)
+    End Function
+
+    <Theory>
+    <InlineData("Assamese", "কলা", "kɒlɒaː")>
+    <InlineData("Bengali", "বাংলা", "bɔɑːɔŋlɔɑː")>
+    <InlineData("Gujarati", "ગુજરાતી", "gəuʤərəəːtəiː")>
+    <InlineData("Hindi", "हिन्दी", "ɦind̪i׃")>
+    <InlineData("Manipuri", "ꯃꯅꯤꯄꯨꯔ", "mənipurə")>
+    <InlineData("Nepali", "रंग", "ɾəŋgə")>
+    <InlineData("Odia", "କମଳ", "kɔmɔɭɔ")>
+    <InlineData("Punjabi", "ਪੰਜਾਬ", "pə ͂ɟabə")>
+    <InlineData("Tamil", "தமிழ்", "tamaiɻa")>
+    <InlineData("Urdu", "اردو", "ərd̪v")>
+    Public Sub ConvertsEachLanguageTheWindowDoesNotList(language As String, text As String, phonemes As String)
+        Assert.Equal(phonemes, Convert(language, text))
+    End Sub
+
+    <Fact>
+    Public Sub UnlistedLanguageGivesTextBackAndNothingGivesEmpty()
+        Assert.Equal("ಕನ್ನಡ", Convert("Sanskrit", "ಕನ್ನಡ"))
+        Assert.Equal("", Convert("Kannada", Nothing))
+    End Sub
+
+    <Theory>
+    <InlineData("Kannada", "ಕ್", "k")>
+    <InlineData("Kannada", "ಕಾ಼", "xaː")>
+    <InlineData("Kannada", "ಶಂಕರ", "ʃaŋkaɾa")>
+    <InlineData("Telugu", "క్", "k")>
+    <InlineData("Telugu", "కా఼", "xaː")>
+    <InlineData("Telugu", "శంకర", "ʃaŋkaɾa")>
+    <InlineData("Malayalam", "അവന്" & ChrW(&H200D), "aʋan")>
+    <InlineData("Malayalam", "സംഗീതം", "samgiːt̪am")>
+    Public Sub ViramaNuktaAnusvaraAndChilluRules(language As String, text As String, phonemes As String)
+        Assert.Equal(phonemes, Convert(language, text))
+    End Sub
+End Class
