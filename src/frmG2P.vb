@@ -42,8 +42,8 @@ Public Class frmG2P
 
         'set fonts for text boxes
         FontPropertyChange(cboFontSource.Text, CInt(nudFontSizeSource.Value), txtSource)
-        ' Setting SelectedIndex above already fires the source combo's handler. The target box
-        ' gets its font only through this call.
+        ' Setting SelectedIndex above already fires each combo's handler when the index changes.
+        ' Like the call above, this one sets the target box's font when it does not.
         FontPropertyChange(cboFontTarget.Text, CInt(nudFontSizeTarget.Value), txtTarget)
         cboSourceLanguage.Focus()
     End Sub
@@ -159,7 +159,7 @@ Public Class frmG2P
         End Select
     End Sub
 
-    Private Sub nudFontSizeTarget_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudFontSizeTarget.ValueChanged
+    Private Sub nudFontSizeTarget_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudFontSizeTarget.ValueChanged, cboFontTarget.SelectedIndexChanged
         FontPropertyChange(cboFontTarget.Text, CInt(nudFontSizeTarget.Value), txtTarget)
     End Sub
 

@@ -62,6 +62,13 @@ Public Class WindowTests
     End Sub
 
     <Fact>
+    Public Sub ChoosingATargetFontSetsTheTargetBoxFont()
+        Dim last As String = CStr(form.cboFontTarget.Items(form.cboFontTarget.Items.Count - 1))
+        form.cboFontTarget.SelectedItem = last
+        Assert.Equal(last, form.txtTarget.Font.Name)
+    End Sub
+
+    <Fact>
     Public Sub ClearEmptiesBothBoxes()
         form.cboSourceLanguage.SelectedItem = "Kannada"
         form.txtSource.Text = "ಕನ್ನಡ"
