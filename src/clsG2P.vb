@@ -23,8 +23,10 @@ Public Class clsG2P
             Case "Hindi"
                 strSourceText = TargetHindiHandler(sb)
             Case "Kannada"
+                TargetVedicHandler(sb)
                 strSourceText = TargetKannadaHandler(sb)
             Case "Malayalam"
+                TargetVedicHandler(sb)
                 strSourceText = TargetMalayalamHandler(sb)
             Case "Manipuri"
                 strSourceText = TargetManipuriHandler(sb)
@@ -37,6 +39,7 @@ Public Class clsG2P
             Case "Tamil"
                 strSourceText = TargetTamilHandler(sb)
             Case "Telugu"
+                TargetVedicHandler(sb)
                 strSourceText = TargetTeluguHandler(sb)
             Case "Urdu"
                 strSourceText = TargetUrduHandler(sb)

@@ -37,4 +37,12 @@ Public Class G2PRuleTests
     Public Sub ViramaNuktaAnusvaraAndChilluRules(language As String, text As String, phonemes As String)
         Assert.Equal(phonemes, Convert(language, text))
     End Sub
+
+    <Theory>
+    <InlineData("Kannada", "ᳲಕ", "xka")>
+    <InlineData("Malayalam", "ᳲപ", "ɸpa")>
+    <InlineData("Telugu", "ᳲక", "xka")>
+    Public Sub VedicSignBeforeAConsonantIsConvertedFirst(language As String, text As String, phonemes As String)
+        Assert.Equal(phonemes, Convert(language, text))
+    End Sub
 End Class
