@@ -654,12 +654,11 @@ Public Class clsG2P
         sb = sb.Replace("ೀ", "¿iː")
         sb = sb.Replace("ು", "¿u")
         sb = sb.Replace("ೂ", "¿uː")
-        ' These four signs carry no marker, so the consonant keeps its own "a" in front of them:
-        ' ಕೃ gives karɨa.
-        sb = sb.Replace("ೃ", "rɨa")
-        sb = sb.Replace("ೄ", "rɨaː")
-        sb = sb.Replace("ೢ", "lɨ̆a")
-        sb = sb.Replace("ೣ", "lɨː")
+        ' As in the Telugu and Malayalam rules, these four signs carry the marker: ಕೃ gives krɨa.
+        sb = sb.Replace("ೃ", "¿rɨa")
+        sb = sb.Replace("ೄ", "¿rɨaː")
+        sb = sb.Replace("ೢ", "¿lɨ̆a")
+        sb = sb.Replace("ೣ", "¿lɨː")
 
 
         sb = sb.Replace("ೆ", "¿e")

@@ -29,12 +29,13 @@ Public Class G2PRuleTests
     <InlineData("Kannada", "ಕ್", "k")>
     <InlineData("Kannada", "ಕಾ಼", "xaː")>
     <InlineData("Kannada", "ಶಂಕರ", "ʃaŋkaɾa")>
+    <InlineData("Kannada", "ಕೃಷ್ಣ", "krɨaʂɳa")>
     <InlineData("Telugu", "క్", "k")>
     <InlineData("Telugu", "కా఼", "xaː")>
     <InlineData("Telugu", "శంకర", "ʃaŋkaɾa")>
     <InlineData("Malayalam", "അവന്" & ChrW(&H200D), "aʋan")>
     <InlineData("Malayalam", "സംഗീതം", "samgiːt̪am")>
-    Public Sub ViramaNuktaAnusvaraAndChilluRules(language As String, text As String, phonemes As String)
+    Public Sub SignRulesOfKannadaTeluguAndMalayalam(language As String, text As String, phonemes As String)
         Assert.Equal(phonemes, Convert(language, text))
     End Sub
 
