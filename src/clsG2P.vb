@@ -1232,10 +1232,8 @@ Public Class clsG2P
         sb = sb.Replace("ସ", "sɔ")
         sb = sb.Replace("ହ", "hɔ")
         sb = sb.Replace("ୟ", "ɻɔ")
-        ' StringBuilder.Replace matches and writes plain text, so the backslash ends up in the
-        ' output: "।" becomes "\." and "॥" becomes "\..".
-        sb = sb.Replace("।", "\.") 'escaping the fullstop as it is a special character in regular expressions that comes to us as mapping rules
-        sb = sb.Replace("॥", "\..")
+        sb = sb.Replace("।", ".")
+        sb = sb.Replace("॥", "..")
         sb = sb.Replace("୦", "0")
         sb = sb.Replace("୧", "1")
         sb = sb.Replace("୨", "2")

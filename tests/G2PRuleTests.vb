@@ -46,4 +46,9 @@ Public Class G2PRuleTests
     Public Sub VedicSignBeforeAConsonantIsConvertedFirst(language As String, text As String, phonemes As String)
         Assert.Equal(phonemes, Convert(language, text))
     End Sub
+
+    <Fact>
+    Public Sub OdiaDandasBecomeFullStops()
+        Assert.Equal("kɔmɔɭɔ. kɔmɔɭɔ..", Convert("Odia", "କମଳ। କମଳ॥"))
+    End Sub
 End Class
