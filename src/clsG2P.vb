@@ -1244,7 +1244,7 @@ Public Class clsG2P
         sb = sb.Replace("୭", "7")
         sb = sb.Replace("୮", "8")
         sb = sb.Replace("୯", "9")
-        sb = sb.Replace("¿a", "")
+        sb = sb.Replace("ɔ¿", "")
 
         TargetOdiaHandler = sb.ToString
 

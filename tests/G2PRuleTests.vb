@@ -51,4 +51,9 @@ Public Class G2PRuleTests
     Public Sub OdiaDandasBecomeFullStops()
         Assert.Equal("kɔmɔɭɔ. kɔmɔɭɔ..", Convert("Odia", "କମଳ। କମଳ॥"))
     End Sub
+
+    <Fact>
+    Public Sub OdiaMarkerDropsTheInherentVowel()
+        Assert.Equal("ki kaː k kɔŋ", Convert("Odia", "କି କା କ୍ କଂ"))
+    End Sub
 End Class
