@@ -35,15 +35,10 @@ Public Class G2PRuleTests
     <InlineData("Telugu", "శంకర", "ʃaŋkaɾa")>
     <InlineData("Malayalam", "അവന്" & ChrW(&H200D), "aʋan")>
     <InlineData("Malayalam", "സംഗീതം", "samgiːt̪am")>
-    Public Sub SignRulesOfKannadaTeluguAndMalayalam(language As String, text As String, phonemes As String)
-        Assert.Equal(phonemes, Convert(language, text))
-    End Sub
-
-    <Theory>
     <InlineData("Kannada", "ᳲಕ", "xka")>
     <InlineData("Malayalam", "ᳲപ", "ɸpa")>
     <InlineData("Telugu", "ᳲక", "xka")>
-    Public Sub VedicSignBeforeAConsonantIsConvertedFirst(language As String, text As String, phonemes As String)
+    Public Sub SignRulesOfKannadaTeluguAndMalayalam(language As String, text As String, phonemes As String)
         Assert.Equal(phonemes, Convert(language, text))
     End Sub
 
