@@ -711,7 +711,7 @@ Public Class clsG2P
         sb = sb.Replace("ಂಬ", "mba")
         sb = sb.Replace("ಂಭ", "mbʱa")
         sb = sb.Replace("ಂಮ", "mma")
-        sb = sb.Replace("ಂ ", "m")
+        sb = sb.Replace("ಂ", "m")
 
         sb = sb.Replace("ಃ", "ah")
 
@@ -1551,7 +1551,7 @@ Public Class clsG2P
         sb = sb.Replace("ంభ", "mbʱa")
         sb = sb.Replace("ంమ", "mma")
 
-        sb = sb.Replace("ం ", "m")
+        sb = sb.Replace("ం", "m")
 
         sb = sb.Replace("ః", "ah")
 

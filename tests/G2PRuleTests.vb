@@ -29,10 +29,14 @@ Public Class G2PRuleTests
     <InlineData("Kannada", "ಕ್", "k")>
     <InlineData("Kannada", "ಕಾ಼", "xaː")>
     <InlineData("Kannada", "ಶಂಕರ", "ʃaŋkaɾa")>
+    <InlineData("Kannada", "ಕನ್ನಡಂ ಕನ್ನಡ", "kannaɖam kannaɖa")>
+    <InlineData("Kannada", "ಸಿಂಹ", "simha")>
     <InlineData("Kannada", "ಕೃಷ್ಣ", "krɨaʂɳa")>
     <InlineData("Telugu", "క్", "k")>
     <InlineData("Telugu", "కా఼", "xaː")>
     <InlineData("Telugu", "శంకర", "ʃaŋkaɾa")>
+    <InlineData("Telugu", "పుస్తకం", "pustakam")>
+    <InlineData("Telugu", "పుస్తకం చదువు", "pustakam ʧaduʋu")>
     <InlineData("Malayalam", "അവന്" & ChrW(&H200D), "aʋan")>
     <InlineData("Malayalam", "സംഗീതം", "samgiːt̪am")>
     <InlineData("Kannada", "ᳲಕ", "xka")>
