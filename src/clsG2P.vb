@@ -1668,6 +1668,37 @@ Public Class clsG2P
         'This function handles the Perso-Arabic script in use in Urdu
         'The base unit here are syllable cluster.
 
+        sb = sb.Replace("بھ", "bʰ")
+        sb = sb.Replace("تھ", "t̪ʰ")
+        sb = sb.Replace("پھ", "pʰ")  'fa-ha ligature is clearly yet another instance ("p"-hey and "p"-ji are ligatured together)
+        sb = sb.Replace("ٹھ", "ʈʰ")  ' ta-ha ligated 
+
+        sb = sb.Replace("جھ", "ɟʰ")
+        sb = sb.Replace("چھ", "cʰ")
+        sb = sb.Replace("کھ", "kʰ")  'kha ligated
+        sb = sb.Replace("گھ", "gʰ")
+        sb = sb.Replace("ڑھ", "ɽʰ")
+        sb = sb.Replace("دھ", "d̪ʰ")
+        sb = sb.Replace("ڈھ", "ɖʰ")
+
+        'there are more complex situations here.   allah-u is marked by a pair of letters but there are different implications
+        sb = sb.Replace("ای", "e")
+        sb = sb.Replace("اَی", "ɛ")
+        sb = sb.Replace("اِی", "i:")
+        sb = sb.Replace("او", "o")
+        sb = sb.Replace("َو", "ɔ")
+        sb = sb.Replace("ُو", "u:")
+        'This is the work around so we handle the avagraha here.
+        'This code deals with the situation where the vowel needs to be explicit 
+        sb = sb.Replace("آ", "ɑ")
+        sb = sb.Replace("اَ", "ə")
+        sb = sb.Replace("اِ", "i")
+        sb = sb.Replace("اُ", "u")
+        'This code deals with the situation where a preceding "a" sound is represnted ("a" is the base unit on which modifiers modify in the indic tradition)
+        sb = sb.Replace("َ", "ə")
+        sb = sb.Replace("ِ", "i")
+        sb = sb.Replace("ُ", "u")
+
         'Base level consonant mapping
         sb = sb.Replace("آ", "ɑ")
         sb = sb.Replace("ا", "ə")
@@ -1705,37 +1736,6 @@ Public Class clsG2P
         sb = sb.Replace("ڈ", "ɖ")
         sb = sb.Replace("ھ", "ɦ")
         sb = sb.Replace("چ", "c")
-
-        sb = sb.Replace("بھ", "bʰ")
-        sb = sb.Replace("تھ", "t̪ʰ")
-        sb = sb.Replace("پھ", "pʰ")  'fa-ha ligature is clearly yet another instance ("p"-hey and "p"-ji are ligatured together)
-        sb = sb.Replace("ٹھ", "ʈʰ")  ' ta-ha ligated 
-
-        sb = sb.Replace("جھ", "ɟʰ")
-        sb = sb.Replace("چھ", "cʰ")
-        sb = sb.Replace("کھ", "kʰ")  'kha ligated
-        sb = sb.Replace("گھ", "gʰ")
-        sb = sb.Replace("ڑھ", "ɽʰ")
-        sb = sb.Replace("دھ", "d̪ʰ")
-        sb = sb.Replace("ڈھ", "ɖʰ")
-
-        'This is the work around so we handle the avagraha here.
-        'This code deals with the situation where the vowel needs to be explicit 
-        sb = sb.Replace("آ", "ɑ")
-        sb = sb.Replace("اَ", "ə")
-        sb = sb.Replace("اِ", "i")
-        sb = sb.Replace("اُ", "u")
-        'This code deals with the situation where a preceding "a" sound is represnted ("a" is the base unit on which modifiers modify in the indic tradition)
-        sb = sb.Replace("َ", "ə")
-        sb = sb.Replace("ِ", "i")
-        sb = sb.Replace("ُ", "u")
-        'there are more complex situations here.   allah-u is marked by a pair of letters but there are different implications
-        sb = sb.Replace("ای", "e")
-        sb = sb.Replace("اَی", "ɛ")
-        sb = sb.Replace("اِی", "i:")
-        sb = sb.Replace("او", "o")
-        sb = sb.Replace("َو", "ɔ")
-        sb = sb.Replace("ُو", "u:")
         TargetUrduHandler = sb.ToString
     End Function
 End Class

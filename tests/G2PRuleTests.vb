@@ -46,6 +46,14 @@ Public Class G2PRuleTests
         Assert.Equal(phonemes, Convert(language, text))
     End Sub
 
+    <Theory>
+    <InlineData("Urdu", "کھانا", "kʰənə")>
+    <InlineData("Urdu", "اور", "or")>
+    <InlineData("Urdu", "اَیسا", "ɛsə")>
+    Public Sub LettersWrittenWithTwoCodesKeepTheirOwnSound(language As String, text As String, phonemes As String)
+        Assert.Equal(phonemes, Convert(language, text))
+    End Sub
+
     <Fact>
     Public Sub OdiaDandasBecomeFullStops()
         Assert.Equal("kɔmɔɭɔ. kɔmɔɭɔ..", Convert("Odia", "କମଳ। କମଳ॥"))
