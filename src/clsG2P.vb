@@ -325,7 +325,7 @@ Public Class clsG2P
         sb = sb.Replace("ं ", "͂ ")
         sb = sb.Replace("ं", "ŋ")
         sb = sb.Replace("ः", "h")
-        sb = sb.Replace("ँ", "͂ ")
+        sb = sb.Replace("ँ", "͂")
         sb = sb.Replace("्", "¿")
         sb = sb.Replace("अ", "ə")
         sb = sb.Replace("आ", "ɑ")

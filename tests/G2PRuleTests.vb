@@ -55,6 +55,11 @@ Public Class G2PRuleTests
     End Sub
 
     <Fact>
+    Public Sub HindiCandrabinduAddsNoSpaceInsideTheWord()
+        Assert.Equal("cɑ͂d̪ə", Convert("Hindi", "चाँद"))
+    End Sub
+
+    <Fact>
     Public Sub OdiaDandasBecomeFullStops()
         Assert.Equal("kɔmɔɭɔ. kɔmɔɭɔ..", Convert("Odia", "କମଳ। କମଳ॥"))
     End Sub
