@@ -50,6 +50,8 @@ Public Class G2PRuleTests
     <InlineData("Urdu", "کھانا", "kʰənə")>
     <InlineData("Urdu", "اور", "or")>
     <InlineData("Urdu", "اَیسا", "ɛsə")>
+    <InlineData("Bengali", "মায়া", "mɔɑːjɔɑː")>
+    <InlineData("Assamese", "মায়া", "mɒaːjɒaː")>
     Public Sub LettersWrittenWithTwoCodesKeepTheirOwnSound(language As String, text As String, phonemes As String)
         Assert.Equal(phonemes, Convert(language, text))
     End Sub
