@@ -52,6 +52,7 @@ Public Class G2PRuleTests
     <InlineData("Urdu", "اَیسا", "ɛsə")>
     <InlineData("Bengali", "মায়া", "mɔɑːjɔɑː")>
     <InlineData("Assamese", "মায়া", "mɒaːjɒaː")>
+    <InlineData("Hindi", "क़िला", "qilɑ")>
     Public Sub LettersWrittenWithTwoCodesKeepTheirOwnSound(language As String, text As String, phonemes As String)
         Assert.Equal(phonemes, Convert(language, text))
     End Sub
