@@ -1276,6 +1276,12 @@ Public Class clsG2P
         sb = sb.Replace("ਂ", "¿ ͂")
 
         ' this is a list of clusters with conjuncts, where the conjuncts are also represented as clusters, but the glyph may actually stack
+        sb = sb.Replace("ੱਲ਼", "ɭɭə")
+        sb = sb.Replace("ੱਸ਼", "ʃʃə")
+        sb = sb.Replace("ੱਫ਼", "ffə")
+        sb = sb.Replace("ੱਜ਼", "zzə")
+        sb = sb.Replace("ੱਗ਼", "ɤɤə")
+        sb = sb.Replace("ੱਖ਼", "xxə")
         sb = sb.Replace("ੱਕ", "kkə")
         sb = sb.Replace("ੱਖ", "kʰkʰə")
         sb = sb.Replace("ੱਗ", "ɡɡə")
@@ -1304,12 +1310,13 @@ Public Class clsG2P
         sb = sb.Replace("ੱੜ", "ɽɽə")
         sb = sb.Replace("ੱਸ", "ssə")
         sb = sb.Replace("ੱਹ", "ɦɦə")
-        sb = sb.Replace("ੱਲ਼", "ɭɭə")
-        sb = sb.Replace("ੱਸ਼", "ʃʃə")
-        sb = sb.Replace("ੱਫ਼", "ffə")
-        sb = sb.Replace("ੱਜ਼", "zzə")
-        sb = sb.Replace("ੱਗ਼", "ɤɤə")
-        sb = sb.Replace("ੱਖ਼", "xxə")
+
+        sb = sb.Replace("ਲ਼", "ɭə")
+        sb = sb.Replace("ਸ਼", "ʃə")
+        sb = sb.Replace("ਫ਼", "fə")
+        sb = sb.Replace("ਜ਼", "zə")
+        sb = sb.Replace("ਗ਼", "ɤə")
+        sb = sb.Replace("ਖ਼", "xə")
 
         sb = sb.Replace("ਅ", "ə")
         sb = sb.Replace("ਆ", "ɑ")
@@ -1348,13 +1355,6 @@ Public Class clsG2P
         sb = sb.Replace("ੜ", "ɽə")
         sb = sb.Replace("ਸ", "sə")
         sb = sb.Replace("ਹ", "ɦə")
-
-        sb = sb.Replace("ਲ਼", "ɭə")
-        sb = sb.Replace("ਸ਼", "ʃə")
-        sb = sb.Replace("ਫ਼", "fə")
-        sb = sb.Replace("ਜ਼", "zə")
-        sb = sb.Replace("ਗ਼", "ɤə")
-        sb = sb.Replace("ਖ਼", "xə")
 
         sb = sb.Replace("।", ".") 'full stop khadi (single pada)
         sb = sb.Replace("॥", "..") 'full stop double khadi(double pada)

@@ -53,6 +53,7 @@ Public Class G2PRuleTests
     <InlineData("Bengali", "মায়া", "mɔɑːjɔɑː")>
     <InlineData("Assamese", "মায়া", "mɒaːjɒaː")>
     <InlineData("Hindi", "क़िला", "qilɑ")>
+    <InlineData("Punjabi", "ਸ਼ੇਰ", "ʃerə")>
     Public Sub LettersWrittenWithTwoCodesKeepTheirOwnSound(language As String, text As String, phonemes As String)
         Assert.Equal(phonemes, Convert(language, text))
     End Sub
