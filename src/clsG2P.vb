@@ -223,6 +223,8 @@ Public Class clsG2P
     ''' deleted before the vowel signs are mapped.
     ''' </summary>
     Private Function TargetGujaratiHandler(ByVal sb As System.Text.StringBuilder) As String
+        sb = sb.Replace("અં", "əŋ")
+        sb = sb.Replace("અઃ", "ah")
         sb = sb.Replace("અ", "ə")
         sb = sb.Replace("આ", "əː")
         sb = sb.Replace("ઇ", "i")
@@ -236,8 +238,6 @@ Public Class clsG2P
         sb = sb.Replace("ઓ", "ɔ")
         sb = sb.Replace("ઔ", "əʋ")
         sb = sb.Replace("ઑ", "ao")
-        sb = sb.Replace("અં", "əŋ")
-        sb = sb.Replace("અઃ", "ah")
         sb = sb.Replace("ક", "kə")
         sb = sb.Replace("ખ", "kʰə")
         sb = sb.Replace("ગ", "gə")
@@ -1130,16 +1130,16 @@ Public Class clsG2P
         sb = sb.Replace("꯹", "9")
 
         sb = sb.Replace("ꫠ", "eː")
-        sb = sb.Replace("ꫠ", "oː")
-        sb = sb.Replace("ꫠ", "ʧə")
-        sb = sb.Replace("ꫠ", "ɲə")
-        sb = sb.Replace("ꫠ", "ʈə")
-        sb = sb.Replace("ꫠ", "ʈʰə")
-        sb = sb.Replace("ꫠ", "ɖə")
-        sb = sb.Replace("ꫠ", "ɖʱə")
-        sb = sb.Replace("ꫠ", "ɳə")
-        sb = sb.Replace("ꫠ", "ɕə")
-        sb = sb.Replace("ꫠ", "ʂə")
+        sb = sb.Replace("ꫡ", "oː")
+        sb = sb.Replace("ꫢ", "ʧə")
+        sb = sb.Replace("ꫣ", "ɲə")
+        sb = sb.Replace("ꫤ", "ʈə")
+        sb = sb.Replace("ꫥ", "ʈʰə")
+        sb = sb.Replace("ꫦ", "ɖə")
+        sb = sb.Replace("ꫧ", "ɖʱə")
+        sb = sb.Replace("ꫨ", "ɳə")
+        sb = sb.Replace("ꫩ", "ɕə")
+        sb = sb.Replace("ꫪ", "ʂə")
 
 
         sb = sb.Replace("ꫫ", "¿iː")
@@ -1359,7 +1359,7 @@ Public Class clsG2P
         sb = sb.Replace("।", ".") 'full stop khadi (single pada)
         sb = sb.Replace("॥", "..") 'full stop double khadi(double pada)
 
-        sb = sb.Replace("०", "0")
+        sb = sb.Replace("੦", "0")
         sb = sb.Replace("੧", "1")
         sb = sb.Replace("੨", "2")
         sb = sb.Replace("੩", "3")
@@ -1432,7 +1432,7 @@ Public Class clsG2P
         sb = sb.Replace("ௌ", "au")
         sb = sb.Replace("ௗ", "La")
         sb = sb.Replace("ஂ", "M")        : sb = sb.Replace("ஃ", "H")
-        sb = sb.Replace("0", "0")
+        sb = sb.Replace("௦", "0")
         sb = sb.Replace("௧", "1")        : sb = sb.Replace("௨", "2")        : sb = sb.Replace("௩", "3")        : sb = sb.Replace("௪", "4")
         sb = sb.Replace("௫", "5")        : sb = sb.Replace("௬", "6")        : sb = sb.Replace("௭", "7")        : sb = sb.Replace("௮", "8")
         sb = sb.Replace("௯", "9")        : sb = sb.Replace("௰", "10")        : sb = sb.Replace("௱", "100")        : sb = sb.Replace("௲", "1000")
@@ -1624,7 +1624,7 @@ Public Class clsG2P
         sb = sb.Replace("ష", "ʂa")
         sb = sb.Replace("స", "sa")
         sb = sb.Replace("హ", "ha")
-        sb = sb.Replace("ౘ ", "t͡sa")
+        sb = sb.Replace("ౘ", "t͡sa")
         sb = sb.Replace("ౙ", "d͡za")
 
         sb = sb.Replace("౦", "0")
