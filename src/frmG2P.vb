@@ -111,7 +111,7 @@ Public Class frmG2P
                 cboFontSource.Text = "Vrinda"
                 nudFontSizeSource.Value = 24
                 txtSource.RightToLeft = Windows.Forms.RightToLeft.Inherit
-            Case "Hindi"
+            Case "Hindi", "Nepali"
                 cboFontSource.Text = "Mangal"
                 nudFontSizeSource.Value = 24
                 txtSource.RightToLeft = Windows.Forms.RightToLeft.Inherit
@@ -134,11 +134,11 @@ Public Class frmG2P
                 txtSource.RightToLeft = Windows.Forms.RightToLeft.Inherit
             Case "Odia"
                 cboFontSource.Text = "Kalinga"
-                nudFontSizeTarget.Value = 24
+                nudFontSizeSource.Value = 24
                 txtSource.RightToLeft = Windows.Forms.RightToLeft.Inherit
             Case "Punjabi"
                 cboFontSource.Text = "Raavi"
-                nudFontSizeTarget.Value = 24
+                nudFontSizeSource.Value = 24
                 txtSource.RightToLeft = Windows.Forms.RightToLeft.Inherit
             Case "Tamil"
                 cboFontSource.Text = "Latha"
