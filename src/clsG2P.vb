@@ -974,9 +974,9 @@ Public Class clsG2P
         sb = sb.Replace("൲", "1000")
 
         'Hoping that joining is permissible with subscripted characters from different encoding nodes
-        sb = sb.Replace("൳ ", "¼")  'says ¾ in image
+        sb = sb.Replace("൳", "¼")  'says ¾ in image
         sb = sb.Replace("൴", "½")
-        sb = sb.Replace("൵ ", "¾")  'says ¼ in image
+        sb = sb.Replace("൵", "¾")  'says ¼ in image
         sb = sb.Replace("൶", "1/16")
         sb = sb.Replace("൷", "⅛")
         sb = sb.Replace("൸", "3/16")
