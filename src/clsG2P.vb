@@ -54,6 +54,7 @@ Public Class clsG2P
     ''' </summary>
     Private Function TargetAssameseHandler(ByVal sb As System.Text.StringBuilder) As String
 
+        sb = sb.Replace("অ", "ɒ")
         sb = sb.Replace("আ", "aː")
         sb = sb.Replace("ই", "i")
         sb = sb.Replace("ঈ", "iː")

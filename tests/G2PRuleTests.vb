@@ -6,6 +6,7 @@ Public Class G2PRuleTests
 
     <Theory>
     <InlineData("Assamese", "কলা", "kɒlɒaː")>
+    <InlineData("Assamese", "অসম", "ɒxɒmɒ")>
     <InlineData("Bengali", "বাংলা", "bɔɑːɔŋlɔɑː")>
     <InlineData("Gujarati", "ગુજરાતી", "gəuʤərəəːtəiː")>
     <InlineData("Hindi", "हिन्दी", "ɦind̪i׃")>
