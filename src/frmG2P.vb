@@ -3,18 +3,18 @@ Public Class frmG2P
     ''' <summary>
     ''' The title string must keep its "|" separators; each piece becomes one tooltip title.
     ''' </summary>
-    Dim ttpTS() As String = title.Split("|"c)
+    Dim ttpTitles() As String = title.Split("|"c)
     Dim titleIndex As Int16 = 0
     Private Sub FontPropertyChange(ByVal strFont As String, ByVal fontSize As Integer, ByVal txtbox As TextBox)
-        Dim strD As String = strFont
+        Dim fontFamilyName As String = strFont
 
         ' Any family whose name contains "Afan Koshur" is requested under that base name.
-        If strD.Contains("Afan Koshur") Then
-            strD = "Afan Koshur"
+        If fontFamilyName.Contains("Afan Koshur") Then
+            fontFamilyName = "Afan Koshur"
         End If
         ' If the font cannot be created, the box keeps its previous font.
         Try
-            Dim fnt As New Font(familyName:=strD, emSize:=fontSize)
+            Dim fnt As New Font(familyName:=fontFamilyName, emSize:=fontSize)
             txtbox.Font = fnt
         Catch
             'do nothing
@@ -23,19 +23,19 @@ Public Class frmG2P
 
     Private Sub G2P_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim fontRawList As New System.Collections.ArrayList
-        Dim fontList As String
+        Dim fontName As String
         ' Input stays disabled until a language is picked, so nothing is typed for conversion
         ' before a language is set.
         txtSource.Enabled = False
         fontRawList.AddRange(System.Drawing.FontFamily.Families)
         For ctr As Integer = 0 To fontRawList.Count - 1
-            fontList = fontRawList(ctr).ToString
+            fontName = fontRawList(ctr).ToString
             ' FontFamily.ToString gives "[FontFamily: Name=Arial]". IndexOf("=") is 17 and the
             ' length is 24, so Substring(18, 5) yields "Arial", dropping the prefix and the
             ' closing bracket.
-            fontList = fontList.Substring(fontList.IndexOf("=") + 1, fontList.Length - 2 - fontList.IndexOf("="))
-            cboFontSource.Items.Add(fontList)
-            cboFontTarget.Items.Add(fontList)
+            fontName = fontName.Substring(fontName.IndexOf("=") + 1, fontName.Length - 2 - fontName.IndexOf("="))
+            cboFontSource.Items.Add(fontName)
+            cboFontTarget.Items.Add(fontName)
         Next
         cboFontSource.SelectedIndex = cboFontSource.Items.IndexOf("Times New Roman")
         cboFontTarget.SelectedIndex = cboFontTarget.Items.IndexOf("Times New Roman")
@@ -53,7 +53,7 @@ Public Class frmG2P
         CallG2P()
     End Sub
 
-    Private Sub cboSourceScript_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboSourceLanguage.SelectedIndexChanged
+    Private Sub cboSourceLanguage_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboSourceLanguage.SelectedIndexChanged
         Dim lang As String
         Dim g2p As clsG2P
 
@@ -100,9 +100,9 @@ Public Class frmG2P
         txtTarget.Text = g2p.WelcomeG2p(cboSourceLanguage.Text, txtSource.Text)
     End Sub
 
-    Private Sub AutoFontSelector(ByVal strSourceLangauge As String)
+    Private Sub AutoFontSelector(ByVal strSourceLanguage As String)
         ' Every case sets RightToLeft, so switching away from Urdu restores left-to-right input.
-        Select Case strSourceLangauge
+        Select Case strSourceLanguage
             Case "Assamese"
                 cboFontSource.Text = "Vrinda"
                 nudFontSizeSource.Value = 24
@@ -180,10 +180,10 @@ Public Class frmG2P
     Private Sub TTPtitleChange(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSource.MouseHover, _
             txtTarget.MouseHover, cboSourceLanguage.MouseHover, cboFontSource.MouseHover, cboFontTarget.MouseHover, _
             CmdClear.MouseHover, lblScript.MouseHover, Label1.MouseHover
-        ttp.ToolTipTitle = ttpTS(titleIndex)
+        ttp.ToolTipTitle = ttpTitles(titleIndex)
         titleIndex += 1S
         ' Wraps back to the first title; with four entries the titles cycle 0, 1, 2, 3, 0.
-        If titleIndex = ttpTS.Length Then
+        If titleIndex = ttpTitles.Length Then
             titleIndex = 0
         End If
     End Sub
