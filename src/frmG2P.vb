@@ -115,7 +115,6 @@ Public Class frmG2P
                 cboFontSource.Text = "Mangal"
                 nudFontSizeSource.Value = 24
                 txtSource.RightToLeft = Windows.Forms.RightToLeft.Inherit
-                txtSource.RightToLeft = Windows.Forms.RightToLeft.Inherit
             Case "Gujarati"
                 cboFontSource.Text = "Shruti"
                 nudFontSizeSource.Value = 24
@@ -146,10 +145,6 @@ Public Class frmG2P
                 txtSource.RightToLeft = Windows.Forms.RightToLeft.Inherit
             Case "Telugu"
                 cboFontSource.Text = "Gautami"
-                nudFontSizeSource.Value = 24
-                txtSource.RightToLeft = Windows.Forms.RightToLeft.Inherit
-            Case "Manipuri"
-                cboFontSource.Text = "Eeyek Unicode"
                 nudFontSizeSource.Value = 24
                 txtSource.RightToLeft = Windows.Forms.RightToLeft.Inherit
             Case "Urdu"
