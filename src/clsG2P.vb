@@ -601,7 +601,6 @@ Public Class clsG2P
         sb = sb.Replace("ᳲప", "ɸప")
         sb = sb.Replace("ᳲఫ", "ɸఫ")
         sb = sb.Replace("ᳲ", "") 'i haven't seen any instance of kha which would leave a standalone a'.  Hence, no 'else' part mentioned
-        sb = sb.Replace("ᳲ", "") 'i haven't seen any instance of kha which would leave a standalone a'.  Hence, no 'else' part mentioned
         TargetVedicHandler = sb.ToString
     End Function
 
